@@ -191,8 +191,8 @@ Public Class DialogDvChat
             newItems.AddRange(bufferSignalTx)
             newItems.AddRange(FormMain.footer)
             FormMain.SerialPort1.Write(newItems.ToArray, 0, newItems.Count)
-            ' TimerSignalTxOff (1000 ms) sends the matching off frame about one second later.
-            ' TimerGetSignal is not re-enabled here.
+            ' TimerSignalTxOff (1000 ms) sends the matching off frame about one second later and
+            ' turns TimerGetSignal on again.
             TimerSignalTxOff.Enabled = True
 
         Catch ex As Exception
@@ -332,6 +332,7 @@ Public Class DialogDvChat
             ' The timer stops only after a successful write, so a failed write is retried on every
             ' tick.
             TimerSignalTxOff.Enabled = False
+            FormMain.TimerGetSignal.Enabled = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

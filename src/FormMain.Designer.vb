@@ -254,6 +254,7 @@ Partial Class FormMain
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.Name = "FormMain"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "TCID5109110"
         CType(Me.NumericUpDownFreq, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

@@ -13,6 +13,7 @@ if [ -z "$DISPLAY" ]; then
     n=90
     while [ -e /tmp/.X$n-lock ]; do n=$((n + 1)); done
     export DISPLAY=:$n
+    echo "session: headless display $DISPLAY" >&2
     Xvfb "$DISPLAY" -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
     pids="$pids $!"
     while [ ! -e /tmp/.X11-unix/X$n ]; do sleep 0.1; done

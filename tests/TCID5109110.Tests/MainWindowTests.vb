@@ -23,12 +23,17 @@ Public Class MainWindowTests
         Ui.Reset()
     End Sub
 
-    Private Shared Function UseList(ByVal content As String) As String
+    ''' <summary>Writes a repeater list in Shift-JIS to a new file.</summary>
+    Private Shared Function ListFile(ByVal content As String) As String
         Dim path As String = IO.Path.GetTempFileName()
         IO.File.WriteAllText(path, content, Text.Encoding.GetEncoding(932))
-        Ui.Run(Sub() Ui.Forms.FormMain.StrOptionDvRepeaterFilePath = path)
         Return path
     End Function
+
+    Private Shared Sub UseList(ByVal content As String)
+        Dim path As String = ListFile(content)
+        Ui.Run(Sub() Ui.Forms.FormMain.StrOptionDvRepeaterFilePath = path)
+    End Sub
 
     Private Shared Sub ChooseTo(ByVal radio As Func(Of RadioButton))
         Ui.Post(Sub() Ui.Forms.FormMain.ButtonTo.PerformClick())
@@ -90,8 +95,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub AreaCqAsksForTheListAndCallsTheRepeater()
-        Dim path As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(path, ListKanto, Text.Encoding.GetEncoding(932))
+        Dim path As String = ListFile(ListKanto)
         Ui.Run(Sub() Ui.Forms.FormMain.LabelDvAccessRepeaterName.Text = "Tokyo430")
         ChooseTo(Function() Ui.Forms.DialogSelectDr.RadioButtonAreaCq)
         Ui.AnswerFilePrompt(path)
@@ -157,8 +161,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub FileSetRebuildsTheTreeFromTheOtherList()
         UseList(ListKanto)
-        Dim other As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(other, ListKyushu, Text.Encoding.GetEncoding(932))
+        Dim other As String = ListFile(ListKyushu)
         Ui.Post(Sub() Ui.Forms.FormMain.ButtonFrom.PerformClick())
         Ui.WaitFor(Function() Ui.Forms.DialogDrSet.Visible AndAlso Ui.Forms.DialogDrSet.TreeViewDrList.Nodes.Count > 0, "the repeater tree")
         Ui.Post(Sub() Ui.Forms.DialogDrSet.ButtonFilePathRepeaterListOpen.PerformClick())

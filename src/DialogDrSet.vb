@@ -42,7 +42,7 @@ Public Class DialogDrSet
         ' A missing or unreadable file ends the load silently, leaving an empty or partial tree.
         Try
             ' 指定されたCSVファイルをShift JISで開く
-            Dim csvFile As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, System.Text.Encoding.GetEncoding(932))
+            Using csvFile As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, System.Text.Encoding.GetEncoding(932))
 
             ' フィールドが文字で区切られていることを設定
             csvFile.TextFieldType = FileIO.FieldType.Delimited
@@ -57,6 +57,7 @@ Public Class DialogDrSet
             csvFile.TrimWhiteSpace = True
 
             TreeViewDrList.Nodes.Clear()
+            csvRecords.Clear()
 
             Dim currentRecords As String()
             Dim csvRecord As String
@@ -114,12 +115,13 @@ Public Class DialogDrSet
                     ' Pass k reads index 20+17k, which is column 3 of row k+1. The check at
                     ' index-2 reads column 1 of the same row, so only rows of the current group
                     ' are added.
+                    searchA = 0
                     For access = 19 To csvRecords.Count - 1 Step 16
 
                         searchA += 1
                         If access + searchA >= csvRecords.Count Then
-                            ' The offset is kept across scans. Resetting it when the end is passed
-                            ' lets the next group's scan start again at row 1.
+                            ' Each scan starts again at row 1: the offset is reset before the scan
+                            ' as well, since a short list can end the scan by the loop's bound.
                             searchA = 0
                             Exit For
                         End If
@@ -133,6 +135,7 @@ Public Class DialogDrSet
 
                             ' Pass k reads index 19+17k, which is column 2 of row k+1. Index+1 is
                             ' column 3 of that row and must equal the current level-2 value.
+                            searchG = 0
                             For gateway = 18 To csvRecords.Count - 1 Step 16
 
                                 searchG += 1
@@ -158,7 +161,7 @@ Public Class DialogDrSet
             ' The root node is the only top-level node, so expanding it shows the column-1 groups.
             TreeViewDrList.TopNode.Expand()
 
-            csvFile.Close()
+            End Using
         Catch
         End Try
     End Sub
@@ -203,7 +206,9 @@ Public Class DialogDrSet
                         FormMain.StrDvGatewayRepeaterCall = ""
                         ' An 8-character call with one space at position 7 loses the space
                         ' ("ABCDEF G" → "ABCDEFG"). With two spaces only the first is kept ("ABCDE
-                        ' G" → "ABCDE G"). Any other shape gives an empty string.
+                        ' G" → "ABCDE G"). Any other shape gives an empty string. flag starts False
+                        ' for each match.
+                        flag = False
                         For Each temp In csvRecords.Item(repeaterCnt + 2)
                             If csvRecords.Item(repeaterCnt + 2) Like "?????? ?" And temp <> " " _
                             Or csvRecords.Item(repeaterCnt + 2) Like "?????  ?" And flag = False Then
@@ -327,7 +332,7 @@ Public Class DialogDrSet
 
         Try
             ' 指定されたCSVファイルをShift JISで開く
-            Dim csvFile As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, System.Text.Encoding.GetEncoding(932))
+            Using csvFile As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath, System.Text.Encoding.GetEncoding(932))
 
             ' フィールドが文字で区切られていることを設定
             csvFile.TextFieldType = FileIO.FieldType.Delimited
@@ -393,6 +398,7 @@ Public Class DialogDrSet
 
                     ' Pass k reads index 20+17k, which is column 3. The field two places earlier
                     ' must match the current group.
+                    searchA = 0
                     For access = 19 To csvRecords.Count - 1 Step 16
 
                         searchA += 1
@@ -410,6 +416,7 @@ Public Class DialogDrSet
 
                             ' Pass k reads index 19+17k, which is column 2. The next field must
                             ' equal the current level-2 value.
+                            searchG = 0
                             For gateway = 18 To csvRecords.Count - 1 Step 16
 
                                 searchG += 1
@@ -434,7 +441,7 @@ Public Class DialogDrSet
 
             TreeViewDrList.TopNode.Expand()
 
-            csvFile.Close()
+            End Using
         Catch
         End Try
     End Sub

@@ -232,22 +232,13 @@ Public Class DialogDvChat
         '
         StrMsgTmp = StrMsgTmp & ChrW(&H20)                              ' append space at the end of string
         StrSendChat = TextBoxSendChat.Text + StrMsgTmp
-        ' Encoding.Default is the system ANSI code page, so the bytes sent depend on the machine's
-        ' locale.
-        bufferSendChat1 = System.Text.Encoding.Default.GetBytes(StrSendChat)
+        ' Shift-JIS, the radio's character set: half-width katakana are single bytes &HA1 to &HDF.
+        bufferSendChat1 = System.Text.Encoding.GetEncoding(932).GetBytes(StrSendChat)
         For i = 0 To bufferSendChat1.Count - 1
-            ' Bytes &HEF, &HBD and &HBE are dropped and each later byte moves down by the count
-            ' dropped so far. The i = 0 branch has the same effect as the Else branch.
-            If (bufferSendChat1(0) = &HEF Or bufferSendChat1(i) = &HBD Or bufferSendChat1(i) = &HBE) And i = 0 Then
-                beleSpace = beleSpace + 1
-            Else
-                If bufferSendChat1(i) = &HEF Or bufferSendChat1(i) = &HBD Or bufferSendChat1(i) = &HBE Then
-                    beleSpace = beleSpace + 1
-                Else
-                    ReDim Preserve bufferSendChat2(i - beleSpace)
-                    bufferSendChat2(i - beleSpace) = bufferSendChat1(i)
-                End If
-            End If
+            ' Every byte is kept: in Shift-JIS &HBD and &HBE are the katakana ｽ and ｾ, and &HEF
+            ' starts a kanji.
+            ReDim Preserve bufferSendChat2(i - beleSpace)
+            bufferSendChat2(i - beleSpace) = bufferSendChat1(i)
         Next
         '
         Try
@@ -260,6 +251,8 @@ Public Class DialogDvChat
             FormMain.SerialPort1.Write(newItems.ToArray, 0, newItems.Count)
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' Nothing was sent: no TX, no log, and the text stays for another try.
+            Return
         End Try
         Delay(50)
 

@@ -84,10 +84,14 @@ Public Class DialogStationsList
             For idxRow As Integer = 0 To countLine - 1
                 Dim lineArray As New System.Collections.Generic.List(Of String)
                 For idxCol As Integer = 0 To DataGridViewStationsList.Columns.Count - 1
-                    ' Empty cells are left out, so a row with only a memo is written as a
-                    ' one-field line.
+                    ' An empty cell is written as an empty field, so the memo stays in its column.
+                    ' A text with a comma or a quote is quoted, as the Load parser reads it back.
                     If DataGridViewStationsList(idxCol, idxRow).Value <> Nothing Then
-                        lineArray.Add(DataGridViewStationsList(idxCol, idxRow).Value.ToString)
+                        Dim cellText As String = DataGridViewStationsList(idxCol, idxRow).Value.ToString
+                        If cellText.Contains(",") Or cellText.Contains("""") Then cellText = """" & cellText.Replace("""", """""") & """"
+                        lineArray.Add(cellText)
+                    Else
+                        lineArray.Add("")
                     End If
                 Next
                 Dim lineArray2() As String = lineArray.ToArray

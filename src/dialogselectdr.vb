@@ -19,7 +19,7 @@ Public Class DialogSelectDr
             Me.Close()
             DialogDrSet.ShowDialog()
 
-        ElseIf (RadioButtonPersonalStation.Enabled) Then
+        ElseIf (RadioButtonPersonalStation.Checked) Then
             Me.Close()
             DialogStationsList.ShowDialog()
         End If

@@ -15,9 +15,10 @@ Public Class MainWindowTests
         Row("3", "関東", "Yokohama430", "Kanagawa", "JP1YCS A", "JP1YCS G", "434.230000", "+"),
         Row("4", "関西", "Osaka12", "Osaka", "ABCDE  G", "ABCDE  G", "1271.000000", ""))
 
+    ''' <summary>A list so short that the tree's scans end by their bound: two rows in two areas.</summary>
     Private Shared ReadOnly ListKyushu As String = String.Join(vbCrLf, Header,
         Row("1", "九州", "Fukuoka430", "Fukuoka", "JP6YHM A", "JP6YHM G", "439.170000", "-"),
-        Row("2", "九州", "Kumamoto430", "Kumamoto", "JP6YIB A", "JP6YIB G", "434.510000", "-"))
+        Row("2", "沖縄", "Naha430", "Okinawa", "JR6YG A", "JR6YG G", "434.510000", "-"))
 
     Public Sub New()
         Ui.Reset()
@@ -137,12 +138,12 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub FromLeavesR2EmptyWhileUrIsCq()
-        UseList(ListKanto)
+        UseList(ListKyushu)
         Ui.Run(Sub() Ui.Forms.FormMain.TextBoxDvUrCall.Text = "CQCQCQ")
         Ui.Post(Sub() Ui.Forms.FormMain.ButtonFrom.PerformClick())
-        ChooseRepeater("Yokohama430")
-        Assert.Equal(Ui.Frame(Ui.ToRadio, &HF, &H12).Concat(Ui.Frame(Ui.ToRadio, &H1F, &H1, "CQCQCQ  JP1YCS A        ")), Ui.ReadFrames(2))
-        Assert.Equal(New Object() {"CQCQCQ", "", "JP1YCS A", ""}, Main())
+        ChooseRepeater("Naha430")
+        Assert.Equal(Ui.Frame(Ui.ToRadio, &HF, &H11).Concat(Ui.Frame(Ui.ToRadio, &H1F, &H1, "CQCQCQ  JR6YG A         ")), Ui.ReadFrames(2))
+        Assert.Equal(New Object() {"CQCQCQ", "", "JR6YG A", ""}, Main())
     End Sub
 
     <Fact>
@@ -167,12 +168,12 @@ Public Class MainWindowTests
         Ui.Post(Sub() Ui.Forms.DialogDrSet.ButtonFilePathRepeaterListOpen.PerformClick())
         Ui.AnswerFilePrompt(other)
         Ui.WaitFor(Function() Nodes(Ui.Forms.DialogDrSet.TreeViewDrList.Nodes).Any(Function(n) n.Text = "Fukuoka430"), "the new tree")
-        Assert.Equal({"", "九州", "Fukuoka", "Fukuoka430", "Kumamoto", "Kumamoto430"},
+        Assert.Equal({"", "九州", "Fukuoka", "Fukuoka430", "沖縄", "Okinawa", "Naha430"},
                      Ui.Run(Function() Nodes(Ui.Forms.DialogDrSet.TreeViewDrList.Nodes).Select(Function(n) n.Text).ToArray))
         Assert.Equal(other, Ui.Run(Function() Ui.Forms.FormMain.StrOptionDvRepeaterFilePath))
-        ChooseRepeater("Kumamoto430")
+        ChooseRepeater("Fukuoka430")
         Ui.WaitFor(Function() Not Ui.Forms.DialogDrSet.Visible, "FROM to close")
-        Assert.Equal("JP6YIB A", Main()(2))
+        Assert.Equal("JP6YHM A", Main()(2))
     End Sub
 
     <Fact>
@@ -202,14 +203,20 @@ Public Class MainWindowTests
         Ui.WaitFor(Function() Ui.Forms.DialogStationsList.Visible, "the stations list")
         Ui.Run(Sub()
                    Dim grid As DataGridView = Ui.Forms.DialogStationsList.DataGridViewStationsList
-                   grid.Rows.Add("JE1QRP", "小林")
+                   grid.Rows.Add("JE1QRP", "小林, Yokohama")
                    grid.Rows.Add(Nothing, "memo only")
                    grid.Rows(0).Selected = True
                    Ui.Forms.DialogStationsList.ToolStripMenuItemDelete.PerformClick()
                    Ui.Forms.DialogStationsList.Cancel_Button.PerformClick()
                End Sub)
         Ui.WaitFor(Function() Not Ui.Forms.DialogStationsList.Visible, "the stations list to close")
-        Assert.Equal({"JH1XYZ,Taro", "JE1QRP,小林", "memo only"}, IO.File.ReadAllLines(path, Text.Encoding.GetEncoding(932)))
+        Assert.Equal({"JH1XYZ,Taro", "JE1QRP,""小林, Yokohama""", ",memo only"}, IO.File.ReadAllLines(path, Text.Encoding.GetEncoding(932)))
+        ChooseTo(Function() Ui.Forms.DialogSelectDr.RadioButtonPersonalStation)
+        Ui.WaitFor(Function() Ui.Forms.DialogStationsList.Visible, "the stations list again")
+        Assert.Equal({"JH1XYZ|Taro", "JE1QRP|小林, Yokohama", "|memo only"},
+                     Ui.Run(Function() Ui.Forms.DialogStationsList.DataGridViewStationsList.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
+                                           Select(Function(r) CStr(r.Cells(0).Value) & "|" & CStr(r.Cells(1).Value)).ToArray))
+        Ui.Run(Sub() Ui.Forms.DialogStationsList.Cancel_Button.PerformClick())
     End Sub
 
     <Fact>

@@ -40,12 +40,12 @@ Public Class RadioTests
         Assert.Equal({"73 GL", "Hello"}, Presets())
 
         Ui.Run(Sub()
-                   Ui.Forms.DialogDvChat.TextBoxSendChat.Text = "CQ CQ"
+                   Ui.Forms.DialogDvChat.TextBoxSendChat.Text = "CQ すせた"
                    Ui.Forms.DialogDvChat.ButtonMsgSend.PerformClick()
                End Sub)
-        Assert.Equal(Ui.Frame(Ui.ToRadio, &H1F, &H2, "CQ CQ ").Concat(Ui.Frame(Ui.ToRadio, &H1C, &H0, &H1)).Concat(Ui.Frame(Ui.ToRadio, &H1C, &H0, &H0)), Ui.ReadFrames(3))
+        Assert.Equal(Ui.Frame(Ui.ToRadio, &H1F, &H2, Text.Encoding.GetEncoding(932).GetBytes("CQ ｽｾﾀ ")).Concat(Ui.Frame(Ui.ToRadio, &H1C, &H0, &H1)).Concat(Ui.Frame(Ui.ToRadio, &H1C, &H0, &H0)), Ui.ReadFrames(3))
         Dim log As String = Ui.Run(Function() Ui.Forms.DialogDvChat.RichTextBoxReceiveChat.Text)
-        Assert.Matches("^JA1ABC\(.+\):CQ CQ", log)
+        Assert.Matches("^JA1ABC\(.+\):CQ ｽｾﾀ", log)
         Assert.Equal({"Sent", "False"}, Ui.Run(Function() {Ui.Forms.DialogDvChat.ButtonMsgSend.Text, CStr(Ui.Forms.FormMain.TimerBlink.Enabled)}))
 
         Ui.WriteAtRadio(Ui.Frame(Ui.FromRadio, &H20, &H1, &H1, "Hello there         ", "JH1XYZ  ", "Taro"))

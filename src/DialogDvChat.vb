@@ -220,31 +220,21 @@ Public Class DialogDvChat
         Dim newItems As New List(Of Byte)
         Dim bufferSetData() As Byte = New Byte() {&H1F, &H2}
         Dim bufferSendChat1() As Byte
-        Dim bufferSendChat2() As Byte
         Dim StrSendChat As String
-        Dim i As Integer
         Dim StrMsgTmp As String = ""
-        Dim beleSpace As Integer
-        '
-        beleSpace = 0
 
         Delay(50)
         '
         StrMsgTmp = StrMsgTmp & ChrW(&H20)                              ' append space at the end of string
         StrSendChat = TextBoxSendChat.Text + StrMsgTmp
-        ' Shift-JIS, the radio's character set: half-width katakana are single bytes &HA1 to &HDF.
+        ' Shift-JIS, the radio's character set: half-width katakana are single bytes &HA1 to &HDF,
+        ' and every byte is sent.
         bufferSendChat1 = System.Text.Encoding.GetEncoding(932).GetBytes(StrSendChat)
-        For i = 0 To bufferSendChat1.Count - 1
-            ' Every byte is kept: in Shift-JIS &HBD and &HBE are the katakana ｽ and ｾ, and &HEF
-            ' starts a kanji.
-            ReDim Preserve bufferSendChat2(i - beleSpace)
-            bufferSendChat2(i - beleSpace) = bufferSendChat1(i)
-        Next
         '
         Try
             newItems.InsertRange(0, FormMain.header)
             newItems.AddRange(bufferSetData)
-            newItems.AddRange(bufferSendChat2)
+            newItems.AddRange(bufferSendChat1)
             newItems.AddRange(FormMain.footer)
             Delay(50)
 

@@ -4,13 +4,13 @@ Public Class DialogDvRxList
     ''' Double-clicking a cell acts like Select.
     ''' </summary>
     Private Sub DataGridViewDvRxList_CellContentDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewDvRxList.CellContentDoubleClick
-        Dim callsgin As String
+        Dim callsign As String
 
         ' Get send call sign
         Try
             ' Column 1 is CALLER. With no current row this throws and nothing changes; an empty
             ' cell also compares equal to "" below.
-            callsgin = DataGridViewDvRxList.CurrentRow.Cells(1).Value
+            callsign = DataGridViewDvRxList.CurrentRow.Cells(1).Value
 
         Catch ex As Exception
 
@@ -18,13 +18,13 @@ Public Class DialogDvRxList
 
         End Try
 
-        If callsgin = "" Then
+        If callsign = "" Then
 
             Exit Sub
         End If
 
         ' Set send call sign to TextBox on DStar Monitor View
-        FormMain.TextBoxDvUrCall.Text = callsgin
+        FormMain.TextBoxDvUrCall.Text = callsign
         FormMain.TextBoxDvGatewayR2.Text = FormMain.StrOptionDvGatewayCall
 
         ' Close Dialog
@@ -49,11 +49,11 @@ Public Class DialogDvRxList
     Private Sub Select_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Select_Button.Click
 
 
-        Dim callsgin As String
+        Dim callsign As String
 
         ' Get send call sign
         Try
-            callsgin = DataGridViewDvRxList.CurrentRow.Cells(1).Value
+            callsign = DataGridViewDvRxList.CurrentRow.Cells(1).Value
 
         Catch ex As Exception
 
@@ -61,13 +61,13 @@ Public Class DialogDvRxList
 
         End Try
 
-        If callsgin = "" Then
+        If callsign = "" Then
 
             Exit Sub
         End If
 
         ' Set send call sign to TextBox on DStar Monitor View
-        FormMain.TextBoxDvUrCall.Text = callsgin
+        FormMain.TextBoxDvUrCall.Text = callsign
         FormMain.TextBoxDvGatewayR2.Text = FormMain.StrOptionDvGatewayCall
 
         ' Close Dialog

@@ -59,7 +59,7 @@ Public Class DialogStationsList
     Private Sub DataGridViewStationsList_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewStationsList.CellDoubleClick
     End Sub
 
-    Private Sub DialogPersonalStationsList_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub DialogStationsList_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
 
     End Sub
 
@@ -67,7 +67,7 @@ Public Class DialogStationsList
     ''' Runs on every close, OK and Cancel alike, and overwrites StationsList.csv with the grid's
     ''' current rows.
     ''' </summary>
-    Private Sub DialogPersonalStationsList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub DialogStationsList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'テキスト文字列をファイルに書き込む
         'ファイルが既に存在している場合は、上書きする
         Using writer As New System.IO.StreamWriter(Application.StartupPath() & "\StationsList.csv", _
@@ -101,7 +101,7 @@ Public Class DialogStationsList
         End Using
     End Sub
 
-    Private Sub DialogPersonalStationsList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DialogStationsList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'テキスト文字列をファイルから読み込む
         Using parser As New Microsoft.VisualBasic.FileIO.TextFieldParser( _
             (Application.StartupPath & "\StationsList.csv"), _

@@ -94,9 +94,7 @@ Public Class DialogStationsList
                         lineArray.Add("")
                     End If
                 Next
-                Dim lineArray2() As String = lineArray.ToArray
-                Dim lineString As String = String.Join(",", lineArray2)
-                writer.WriteLine(lineString)
+                writer.WriteLine(String.Join(",", lineArray))
             Next
         End Using
     End Sub

@@ -111,7 +111,7 @@ Public Class DialogDvChat
     Public Sub PlLoadDvChatText()
         Dim ix As Integer
         Dim readLine As String
-        Dim StrChatText1 As Integer
+        Dim idxEqual As Integer
         Dim StrChatText() As String
         Dim StrPrcText() As String
 
@@ -130,8 +130,8 @@ Public Class DialogDvChat
         For Each readLine In StrPrcText
             StrChatText(ix) = readLine
             ' InStr returns 0 when there is no "=", so Mid then keeps the whole line.
-            StrChatText1 = InStr(StrChatText(ix), "=")
-            StrChatText(ix) = Mid(StrChatText(ix), StrChatText1 + 1)
+            idxEqual = InStr(StrChatText(ix), "=")
+            StrChatText(ix) = Mid(StrChatText(ix), idxEqual + 1)
             ' Reading stops at the first empty value, so presets after a blank slot are not
             ' loaded.
             If StrChatText(ix) = "" Then

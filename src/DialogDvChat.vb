@@ -25,14 +25,11 @@ Public Class DialogDvChat
     '-----------------------------------------------------------------------
     Public Sub PlSaveDvChatText()
         ' Index 0 is unused. Slots 1 to 10 match the DVCHATTEXT keys.
-        Dim StrOptionwk1(0 To 10) As String
+        Dim StrOptionwk1(0 To OPTION_DV_CHAT_TEXT10) As String
         Dim I As Integer
         '
         For I = 0 To ComboBoxMsgSelector.Items.Count Step 1
-            Dim Index As Integer
-            Index = I
-            '
-            Select Case Index
+            Select Case I
                 Case 0
                     StrOptionDvChatText1 = ""
                     StrOptionDvChatText2 = ""
@@ -45,25 +42,25 @@ Public Class DialogDvChat
                     StrOptionDvChatText9 = ""
                     StrOptionDvChatText10 = ""
 
-                Case 1
+                Case OPTION_DV_CHAT_TEXT1
                     StrOptionDvChatText1 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 2
+                Case OPTION_DV_CHAT_TEXT2
                     StrOptionDvChatText2 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 3
+                Case OPTION_DV_CHAT_TEXT3
                     StrOptionDvChatText3 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 4
+                Case OPTION_DV_CHAT_TEXT4
                     StrOptionDvChatText4 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 5
+                Case OPTION_DV_CHAT_TEXT5
                     StrOptionDvChatText5 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 6
+                Case OPTION_DV_CHAT_TEXT6
                     StrOptionDvChatText6 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 7
+                Case OPTION_DV_CHAT_TEXT7
                     StrOptionDvChatText7 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 8
+                Case OPTION_DV_CHAT_TEXT8
                     StrOptionDvChatText8 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 9
+                Case OPTION_DV_CHAT_TEXT9
                     StrOptionDvChatText9 = ComboBoxMsgSelector.Items.Item(I - 1)
-                Case 10
+                Case OPTION_DV_CHAT_TEXT10
                     StrOptionDvChatText10 = ComboBoxMsgSelector.Items.Item(I - 1)
             End Select
         Next

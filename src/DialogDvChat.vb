@@ -203,35 +203,29 @@ Public Class DialogDvChat
     End Sub
 
     Private Sub ButtonMsgSend_Click(sender As Object, e As EventArgs) Handles ButtonMsgSend.Click
-        Dim StrTrnMsg As String = TextBoxSendChat.Text
         ' Hiragana becomes katakana, then full-width becomes half-width. Narrowing can split a
         ' voiced kana into two characters, so the text may exceed the 19-character MaxLength,
         ' which limits only typed input.
-        Dim StrTrnMsg1 As String = StrConv(StrTrnMsg, vbKatakana)
-        Dim StrTrnMsg2 As String = StrConv(StrTrnMsg1, vbNarrow)
-
         ' Writing the text back fires TextChanged, which sets the button to "Send?" and starts
         ' TimerBlink again.
-        TextBoxSendChat.Text = StrTrnMsg2
+        TextBoxSendChat.Text = StrConv(StrConv(TextBoxSendChat.Text, vbKatakana), vbNarrow)
 
         Dim newItems As New List(Of Byte)
         Dim bufferSetData() As Byte = New Byte() {&H1F, &H2}
-        Dim bufferSendChat1() As Byte
+        Dim bufferSendChat() As Byte
         Dim StrSendChat As String
-        Dim StrMsgTmp As String = ""
 
         Delay(50)
         '
-        StrMsgTmp = StrMsgTmp & ChrW(&H20)                              ' append space at the end of string
-        StrSendChat = TextBoxSendChat.Text + StrMsgTmp
+        StrSendChat = TextBoxSendChat.Text + " "                        ' append space at the end of string
         ' Shift-JIS, the radio's character set: half-width katakana are single bytes &HA1 to &HDF,
         ' and every byte is sent.
-        bufferSendChat1 = System.Text.Encoding.GetEncoding(932).GetBytes(StrSendChat)
+        bufferSendChat = System.Text.Encoding.GetEncoding(932).GetBytes(StrSendChat)
         '
         Try
             newItems.InsertRange(0, FormMain.header)
             newItems.AddRange(bufferSetData)
-            newItems.AddRange(bufferSendChat1)
+            newItems.AddRange(bufferSendChat)
             newItems.AddRange(FormMain.footer)
             Delay(50)
 

@@ -331,9 +331,7 @@ Public Class DialogDvChat
             ' No limit is enforced here, but only the first ten entries are saved.
             ComboBoxMsgSelector.Items.Insert(0, ComboBoxMsgSelector.Text)
         Else
-            If duplicateFlag = True Then
-                MsgBox("This is a duplicate Message.", MsgBoxStyle.Critical, "Can't add the Message...")
-            End If
+            MsgBox("This is a duplicate Message.", MsgBoxStyle.Critical, "Can't add the Message...")
         End If
     End Sub
 

@@ -570,7 +570,7 @@ Public Class DialogDrSet
     Private Sub DialogDrSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Load runs before the first Activated, so a saved path is already in the box and the file
         ' prompt is skipped.
-        TextBoxFilePathRepeaterList.Text() = FormMain.StrOptionDvRepeaterFilePath
+        TextBoxFilePathRepeaterList.Text = FormMain.StrOptionDvRepeaterFilePath
     End Sub
 
     Private Sub TreeViewDrList_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewDrList.AfterSelect

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 2 to 9 of the main window, driven through its buttons and the dialogs it opens.
+''' The main window's settings and what they send, driven through its buttons and the dialogs it opens.
 ''' </summary>
 Public Class MainWindowTests
     Private Shared ReadOnly Header As String = String.Join(",", Enumerable.Range(0, 17).Select(Function(i) "h" & i))

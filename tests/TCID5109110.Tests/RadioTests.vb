@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 10 and 11: the chat on the air and the stations heard, with the test playing the radio.
+''' The chat on the air and the stations heard, with the test playing the radio.
 ''' </summary>
 Public Class RadioTests
     Public Sub New()

@@ -240,7 +240,7 @@ Public Class DialogDvChat
         PvChatSignalTx()
 
         ' New entries go on top, so the log reads newest first.
-        RichTextBoxReceiveChat.Text = FormMain.TextBoxDvMyCall.Text & "(" & CStr(Now) & "):" + TextBoxSendChat.Text + vbCrLf & RichTextBoxReceiveChat.Text
+        RichTextBoxReceiveChat.Text = FormMain.TextBoxDvMyCall.Text & "(" & Now & "):" + TextBoxSendChat.Text + vbCrLf & RichTextBoxReceiveChat.Text
         ' Clearing the box fires TextChanged again. The "Sent" text and the blink stop must come
         ' after this line, or TextChanged's settings remain.
         TextBoxSendChat.Text = ""

@@ -85,7 +85,7 @@ Public Class FormMain
                 End If
             Next
             If CheckBoxDvChatOnOff.Checked Then
-                DialogDvChat.RichTextBoxReceiveChat.Text = StrCaller & "(" & CStr(Now) & "):" + StrMsg + vbCrLf & DialogDvChat.RichTextBoxReceiveChat.Text
+                DialogDvChat.RichTextBoxReceiveChat.Text = StrCaller & "(" & Now & "):" + StrMsg + vbCrLf & DialogDvChat.RichTextBoxReceiveChat.Text
             End If
         End If
     End Sub

@@ -70,7 +70,8 @@ Module Radio
         Loop
     End Sub
 
-    Private Function Ascii(ByVal data() As Byte, ByVal start As Integer, ByVal count As Integer) As String
+    ''' <summary>A fixed-width field of a frame as text (Shift-JIS), cut at the frame's end.</summary>
+    Private Function FieldText(ByVal data() As Byte, ByVal start As Integer, ByVal count As Integer) As String
         Return System.Text.Encoding.GetEncoding(932).GetString(data, start, Math.Max(0, Math.Min(count, data.Length - start)))
     End Function
 
@@ -79,10 +80,10 @@ Module Radio
             duplex = {"simplex", "duplex -", "duplex +"}(data(1) - &H10)
             Console.WriteLine("radio: " & duplex)
         ElseIf data.Length >= 2 AndAlso data(0) = &H1F AndAlso data(1) = &H1 Then
-            urCall = Ascii(data, 2, 8) : r1Call = Ascii(data, 10, 8) : r2Call = Ascii(data, 18, 8)
+            urCall = FieldText(data, 2, 8) : r1Call = FieldText(data, 10, 8) : r2Call = FieldText(data, 18, 8)
             Console.WriteLine("radio: UR [" & urCall & "] R1 [" & r1Call & "] R2 [" & r2Call & "]")
         ElseIf data.Length >= 2 AndAlso data(0) = &H1F AndAlso data(1) = &H2 Then
-            txMessage = Ascii(data, 2, data.Length - 2)
+            txMessage = FieldText(data, 2, data.Length - 2)
             Console.WriteLine("radio: TX message [" & txMessage & "]")
         ElseIf data.Length = 3 AndAlso data(0) = &H1C AndAlso data(1) = &H0 AndAlso data(2) = &H1 Then
             Console.WriteLine("radio: TX on, " & duplex & ", UR [" & urCall & "] R1 [" & r1Call & "] R2 [" & r2Call & "] message [" & txMessage & "]")
